@@ -187,7 +187,7 @@ Public Class Form1
         End If
         'データ送信
         udpClient.BeginSend(sendBytes, sendBytes.Length, _
-                "255.255.255.255", TgtPort, AddressOf SendCallback, udpClient)
+                If(Environment.GetEnvironmentVariable("UNITIMER_ADDRESS"), "255.255.255.255"), TgtPort, AddressOf SendCallback, udpClient)
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         ' With a reserved time the start waits for Timer1. Text is broadcast either way.
