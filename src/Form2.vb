@@ -66,6 +66,10 @@ Public Class Form2
                 BackColor = Color.Gold
             Case "101" '交代
                 TurnChange()
+                ' Restarting lines the next tick up with the parent's, so a tick of this station's
+                ' that was still due does not count 59 down to 58 at once.
+                TimerS.Enabled = False
+                TimerS.Enabled = True
             Case "200" '開始
                 MinuteLeft = MinuteSet
                 SecondCount = 0

@@ -75,7 +75,6 @@ Public Class Form2Tests
             Assert.True(Wire.Pump(Function() f.BackColor = Color.Red))
             Assert.Equal("04:59", f.Label1.Text & ":" & f.Label2.Text)
             f.TimerS.Interval = 10
-            f.TimerS.Enabled = True
             Assert.True(Wire.Pump(Function() f.Label2.Text = "55"))
             Assert.Equal(Color.WhiteSmoke, f.BackColor)
         Finally
@@ -87,10 +86,11 @@ Public Class Form2Tests
         Dim f = Station()
         Try
             f.ComboBox1.SelectedIndex = 2
+            Wire.Send(7777, "田中")
             Wire.Send(7979, "佐藤")
             Assert.True(Wire.Pump(Function() f.TextBox3.Text = "佐藤"))
-            Using teamA As New UdpClient(7777)
-            End Using
+            Wire.Pump(Function() False, 0.2)
+            Assert.Equal("", f.TextBox1.Text)
         Finally
             f.Close()
         End Try
