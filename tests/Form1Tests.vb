@@ -1,4 +1,4 @@
-''' <summary>Jobs 1–15 of Form1, the parent, driven through its own controls.</summary>
+''' <summary>Jobs 1–13 and 15 of Form1, the parent, driven through its own controls; job 14 is in Form2Tests.</summary>
 Public Class Form1Tests
     Const Exe As String = "UniSwapTimer4membersIP56.exe"
 
