@@ -263,10 +263,12 @@ Public Class Form1
         End If
     End Sub
     Private Sub NumericUpDown1_ValueChanged(sender As Object, e As EventArgs) Handles NumericUpDown1.ValueChanged
-        ' The control allows 1–20, so the value fits Int16. A change made while running applies
-        ' only at the next wrap or stop, since MinuteLeft is left alone.
+        ' The control allows 1–20, so the value fits Int16. A change made while running or paused
+        ' applies only at the next wrap or stop, so until then the minutes left stay shown.
         MinuteSet = NumericUpDown1.Value
-        Label1.Text = Format(MinuteSet, "00")
+        If Button2.Enabled = False Then
+            Label1.Text = Format(MinuteSet, "00")
+        End If
         SendMsg(MinuteSet.ToString, Port6)
     End Sub
     Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox3.CheckedChanged

@@ -2,6 +2,7 @@ Public Class Form2
     Dim MinuteSet As Int16 = 5 'タイマーにセットする時間
     Dim MinuteLeft As Int16 = 0 'タイマーに残っている時間(分)
     Dim SecondCount As Int16 = 0 '秒数のカウンター
+    Dim Counting As Boolean = False '"200"から"203"までの間、一時停止中も含む
     Dim udpClients() As UdpClient = {} 'Port1～Port6の受信ソケット
     Dim Port1 As Integer = 7777 '入力者Aの入力ポート番号、Port2～Port6はその後に続く
     '━━━━━入力者の色設定━━━━━
@@ -54,7 +55,9 @@ Public Class Form2
             boxes(Index).Text = RcvMsg
         ElseIf Index = 5 Then '分の設定
             MinuteSet = Val(RcvMsg)
-            Label1.Text = Format(MinuteSet, "00")
+            If Not Counting Then
+                Label1.Text = Format(MinuteSet, "00")
+            End If
         Else
             CodeMsg(RcvMsg)
         End If
@@ -71,6 +74,7 @@ Public Class Form2
                 TimerS.Enabled = False
                 TimerS.Enabled = True
             Case "200" '開始
+                Counting = True
                 MinuteLeft = MinuteSet
                 SecondCount = 0
                 ShowTime()
@@ -80,6 +84,7 @@ Public Class Form2
             Case "202" '再開
                 TimerS.Enabled = True
             Case "203" '停止
+                Counting = False
                 TimerS.Enabled = False
                 BackColor = Color.WhiteSmoke
                 Label2.ForeColor = Color.Black

@@ -91,6 +91,10 @@ Public Class Form1Tests
             f.NumericUpDown1.Value = 12
             Assert.Contains("12", wire.Take(7782, "12"))
             Assert.Equal("12", f.Label1.Text)
+            f.Button1.PerformClick()
+            Wire.Pump(Function() f.Label2.Text = "59")
+            f.NumericUpDown1.Value = 3
+            Assert.Equal("11", f.Label1.Text)
         End Using
     End Sub
 

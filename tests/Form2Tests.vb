@@ -55,11 +55,14 @@ Public Class Form2Tests
             Assert.True(Wire.Pump(Function() f.Label1.Text & f.Label2.Text = "0259"))
             Wire.Send(7781, "201")
             Assert.True(Wire.Pump(Function() Not f.TimerS.Enabled))
+            Wire.Send(7782, "7")
+            Wire.Pump(Function() False, 0.3)
+            Assert.Equal("02", f.Label1.Text)
             Wire.Send(7781, "202")
             Assert.True(Wire.Pump(Function() f.TimerS.Enabled))
             Wire.Send(7781, "203")
             Assert.True(Wire.Pump(Function() Not f.TimerS.Enabled))
-            Assert.Equal("03:00", f.Label1.Text & ":" & f.Label2.Text)
+            Assert.Equal("07:00", f.Label1.Text & ":" & f.Label2.Text)
         Finally
             f.Close()
         End Try
