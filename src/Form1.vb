@@ -30,15 +30,13 @@ Public Class Form1
     Dim NonactiveCl As Color = Color.LightBlue '待機中の色
     '----タイマーセットをするための時間を計測する-----
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
-        Dim date1 As Date = Now
-        Dim date2 As Date = StartTimePicker1.Value
         Dim staTime As Int16
         Dim endTime As Int16
         ' HHmm is read as a number, so 09:05 becomes 905 and 23:59 becomes 2359, which fits Int16.
         ' The date is ignored, so a start time earlier on the clock than now fires on the next
         ' tick.
-        endTime = Int16.Parse(date1.ToString("HHmm"))
-        staTime = Int16.Parse(date2.ToString("HHmm"))
+        endTime = Int16.Parse(Now.ToString("HHmm"))
+        staTime = Int16.Parse(StartTimePicker1.Value.ToString("HHmm"))
         If staTime <= endTime Then '開始時刻が現在時刻以下なら
             ' Disabling here makes the reservation fire only once. StopBtn also disables it to
             ' cancel a reservation.
@@ -309,7 +307,6 @@ Public Class Form1
         SendMsg("200", Port5)
     End Sub
     Private Sub ResumeBtn() '一時停止ボタン/再開ボタンを押したときの挙動
-        Dim resumeTime As String = System.DateTime.Now.ToString("HH:mm:ss")
         If TimerS.Enabled = True Then
             TimerS.Enabled = False
             Button2.Text = "再開"
@@ -401,10 +398,8 @@ Public Class Form1
         ColorDialog1.Color = ActiveCl
         ColorDialog1.AllowFullOpen = False
         ColorDialog1.SolidColorOnly = False
-        Dim myColor As Color
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            myColor = ColorDialog1.Color
-            ActiveCl = myColor
+            ActiveCl = ColorDialog1.Color
         End If
         ' Runs even when the dialog is cancelled, which re-broadcasts the current layout.
         ChangeBkColor()
@@ -416,10 +411,8 @@ Public Class Form1
         ColorDialog1.Color = NonactiveCl
         ColorDialog1.AllowFullOpen = False
         ColorDialog1.SolidColorOnly = False
-        Dim myColor As Color
         If ColorDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            myColor = ColorDialog1.Color
-            NonactiveCl = myColor
+            NonactiveCl = ColorDialog1.Color
         End If
         ChangeBkColor()
     End Sub
