@@ -31,13 +31,13 @@ Public Class Form1
     '----タイマーセットをするための時間を計測する-----
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         Dim staTime As Int16
-        Dim endTime As Int16
+        Dim nowTime As Int16
         ' HHmm is read as a number, so 09:05 becomes 905 and 23:59 becomes 2359, which fits Int16.
         ' The date is ignored, so a start time earlier on the clock than now fires on the next
         ' tick.
-        endTime = Int16.Parse(Now.ToString("HHmm"))
+        nowTime = Int16.Parse(Now.ToString("HHmm"))
         staTime = Int16.Parse(StartTimePicker1.Value.ToString("HHmm"))
-        If staTime <= endTime Then '開始時刻が現在時刻以下なら
+        If staTime <= nowTime Then '開始時刻が現在時刻以下なら
             ' Disabling here makes the reservation fire only once. StopBtn also disables it to
             ' cancel a reservation.
             StartBtn()
