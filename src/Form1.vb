@@ -8,7 +8,7 @@ Public Class Form1
     ''' Only ever increases. ChangeBkColor reduces it with Mod, so it needs no wrap.
     ''' </summary>
     Dim TurnState As Integer = 0 '0表示でどの入力者に順番が回ったか管理する
-    Dim Coop As Int16 = 2 '1で連携入力 2で単独入力
+    Dim Coop As Int16 = 2 '1で単独入力 2で連携入力
     Dim Members As Int16 = 3 '入力者数
     Dim udpClient As UdpClient = Nothing
     '-------------------------------------------------------
@@ -75,7 +75,7 @@ Public Class Form1
             If Coop = 2 Then
                 ' With four members the two pairs alternate, so this uses Mod 2 rather than Mod
                 ' Members.
-                Select Case TurnState Mod 2 '単独入力で４人
+                Select Case TurnState Mod 2 '連携入力で４人
                     Case 0 '0の時は1,2
                         TextBox1.BackColor = ActiveCl
                         TextBox2.BackColor = ActiveCl
@@ -90,7 +90,7 @@ Public Class Form1
                         SendMsg("01", Port5)
                 End Select
             ElseIf Coop = 1 Then
-                Select Case TurnState Mod Members '連携入力で４人
+                Select Case TurnState Mod Members '単独入力で４人
                     Case 0 '0の時は1
                         TextBox1.BackColor = ActiveCl
                         TextBox2.BackColor = NonactiveCl
@@ -121,7 +121,7 @@ Public Class Form1
             If Coop = 2 Then
                 ' In pairs, three members rotate 1+2, 2+3, 1+3, so each member sits out one shift
                 ' in three.
-                Select Case TurnState Mod Members '単独入力で３人
+                Select Case TurnState Mod Members '連携入力で３人
                     Case 0 '0の時は1,2
                         TextBox1.BackColor = ActiveCl
                         TextBox2.BackColor = ActiveCl
@@ -139,7 +139,7 @@ Public Class Form1
                         SendMsg("08", Port5)
                 End Select
             ElseIf Coop = 1 Then
-                Select Case TurnState Mod Members '連携入力で３人
+                Select Case TurnState Mod Members '単独入力で３人
                     Case 0 '0の時は1
                         TextBox1.BackColor = ActiveCl
                         TextBox2.BackColor = NonactiveCl
